@@ -3,6 +3,10 @@ using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 namespace OLXLib
 {
+    [ComImport, Guid("00067274-0000-0000-C000-000000000046"), CoClass(typeof(ViewCtlClass))]
+    public interface ViewCtl : IViewCtl, ViewCtlEvents_Event
+    {
+    }
     /// <summary>
     /// Runtime-callable wrapper for the COM view control; the Guid is the class id used to create
     /// it and ComSourceInterfaces wires ViewCtlEvents so the host can subscribe with ordinary .NET
@@ -146,6 +150,14 @@ namespace OLXLib
         /// </summary>
         [TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0xf005)]
         public virtual extern void ExplorerBeforeViewSwitch([MarshalAs(UnmanagedType.BStr)] string bStrNewView, ref bool pVarCancel);
+        [method: MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern event ViewCtlEvents_BeforeViewSwitchEventHandler BeforeViewSwitch;
+        [method: MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern event ViewCtlEvents_ViewSwitchEventHandler ViewSwitch;
+        [method: MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern event ViewCtlEvents_ActivateEventHandler Activate;
+        [method: MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern event ViewCtlEvents_SelectionChangeEventHandler SelectionChange;
     }
     /// <summary>
     /// ComVisible(false) keeps these handler delegates out of what is exported to COM; they are
@@ -163,6 +175,14 @@ namespace OLXLib
     public delegate void ViewCtlEvents_SelectionChangeEventHandler();
     [ComVisible(false)]
     public delegate void ViewCtlEvents_ViewSwitchEventHandler();
+    [ComEventInterface(typeof(ViewCtlEvents), typeof(ViewCtlEvents_EventProvider)), ComVisible(false)]
+    public interface ViewCtlEvents_Event
+    {
+        event ViewCtlEvents_BeforeViewSwitchEventHandler BeforeViewSwitch;
+        event ViewCtlEvents_ViewSwitchEventHandler ViewSwitch;
+        event ViewCtlEvents_ActivateEventHandler Activate;
+        event ViewCtlEvents_SelectionChangeEventHandler SelectionChange;
+    }
     /// <summary>
     /// Outgoing event interface of the control, dispatched only through IDispatch; each handler is
     /// matched by its DispId, not by its name, so the numbers here must not change.

@@ -475,6 +475,30 @@ namespace OLXLib
             }
         }
 
+        event OLXLib.ViewCtlEvents_BeforeViewSwitchEventHandler OLXLib.ViewCtlEvents_Event.BeforeViewSwitch
+        {
+            add { add_BeforeViewSwitch(value); }
+            remove { remove_BeforeViewSwitch(value); }
+        }
+
+        event OLXLib.ViewCtlEvents_ViewSwitchEventHandler OLXLib.ViewCtlEvents_Event.ViewSwitch
+        {
+            add { add_ViewSwitch(value); }
+            remove { remove_ViewSwitch(value); }
+        }
+
+        event OLXLib.ViewCtlEvents_ActivateEventHandler OLXLib.ViewCtlEvents_Event.Activate
+        {
+            add { add_Activate(value); }
+            remove { remove_Activate(value); }
+        }
+
+        event OLXLib.ViewCtlEvents_SelectionChangeEventHandler OLXLib.ViewCtlEvents_Event.SelectionChange
+        {
+            add { add_SelectionChange(value); }
+            remove { remove_SelectionChange(value); }
+        }
+
         /// <summary>
         /// The connection point is not looked up here; that waits for the first handler to be
         /// added.
@@ -978,6 +1002,13 @@ namespace OLXLib
                 System.Runtime.InteropServices.UnmanagedType.BStr)] 
             string bStrNewView,
             ref bool pVarCancel);
+    }
+
+    [System.Runtime.InteropServices.ComImport()]
+    [System.Runtime.InteropServices.Guid("00067276-0000-0000-C000-000000000046")]
+    [System.Runtime.InteropServices.CoClass(typeof(OLXLib.ObjectModelCtlClass))]
+    public interface ObjectModelCtl : OLXLib.IObjectModelAccess
+    {
     }
 
     /// <summary>
