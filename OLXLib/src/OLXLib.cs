@@ -527,7 +527,8 @@ namespace OLXLib
     /// Defines values that determine what action is to be taken
     //  when the Refresh method is applied.
     /// </summary>
-    [System.Runtime.InteropServices.TypeLibType(((short)(16)))]
+    [System.Runtime.InteropServices.TypeLibType(
+        System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     public enum FIELDREGISTRY_REFRESHOPTIONS
     {
 
@@ -542,7 +543,8 @@ namespace OLXLib
     /// These constants are synonyms for the identically-named constants
     /// that belong to the FIELDREGISTRY_REFRESHOPTIONS enumeration.
     /// </summary>
-    [System.Runtime.InteropServices.TypeLibType(((short)(16)))]
+    [System.Runtime.InteropServices.TypeLibType(
+        System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     public enum FR_REFRESHOPTIONS
     {
 
@@ -562,7 +564,9 @@ namespace OLXLib
     /// order and these dispatch IDs, and ObjectModelCtlClass declares them in the same order.
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
-    [System.Runtime.InteropServices.TypeLibType(((short)(4160)))]
+    [System.Runtime.InteropServices.TypeLibType(
+        System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable
+        | System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.Guid("00067276-0000-0000-C000-000000000046")]
     public interface IObjectModelAccess
     {
@@ -637,7 +641,9 @@ namespace OLXLib
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.Guid("00067274-0000-0000-C000-000000000046")]
-    [System.Runtime.InteropServices.TypeLibType(((short)(4160)))]
+    [System.Runtime.InteropServices.TypeLibType(
+        System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable
+        | System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     public interface IViewCtl
     {
 
@@ -909,7 +915,8 @@ namespace OLXLib
         /// must be called after the new mimesg dialog box has been created.
         /// </summary>
         [System.Runtime.InteropServices.DispId(51)]
-        [System.Runtime.InteropServices.TypeLibFunc(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFunc(
+            System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void AddressMessage(
             [System.Runtime.InteropServices.In()]
             [System.Runtime.InteropServices.MarshalAs(
@@ -920,7 +927,8 @@ namespace OLXLib
         /// must be called after the new mimemt dialog box has been created.
         /// </summary>
         [System.Runtime.InteropServices.DispId(52)]
-        [System.Runtime.InteropServices.TypeLibFunc(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFunc(
+            System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void AddressMeeting(
             [System.Runtime.InteropServices.In()]
             [System.Runtime.InteropServices.MarshalAs(
@@ -932,7 +940,8 @@ namespace OLXLib
         /// dispatch IDs skip a number.
         /// </summary>
         [System.Runtime.InteropServices.DispId(54)] 
-        [System.Runtime.InteropServices.TypeLibFunc(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFunc(
+            System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void SaveView(
             [System.Runtime.InteropServices.In()]
             [System.Runtime.InteropServices.MarshalAs(
@@ -943,7 +952,8 @@ namespace OLXLib
         /// The attribute order on a member does not matter; the dispatch ID and the member's
         /// position do.
         /// </summary>
-        [System.Runtime.InteropServices.TypeLibFunc(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFunc(
+            System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         [System.Runtime.InteropServices.DispId(55)]
         void SetDesignMode();
 
@@ -960,7 +970,8 @@ namespace OLXLib
         /// Causes the field registry to be reevaluated. Useful for refreshing the field registry if a folder has been moved.
         /// </summary>
         [System.Runtime.InteropServices.DispId(66)] 
-        [System.Runtime.InteropServices.TypeLibFunc(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFunc(
+            System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void RefreshFieldRegistry(
             [System.Runtime.InteropServices.In()]
             [System.Runtime.InteropServices.ComAliasName("OLXLib.FR_REFRESHOPTIONS")]
@@ -970,7 +981,8 @@ namespace OLXLib
         /// Calls Outlook's activate javascript event for the Outlook Today control.
         /// See the Outlook Today pages for documentation on using Outlook Today.
         /// </summary>
-        [System.Runtime.InteropServices.TypeLibFunc(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFunc(
+            System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         [System.Runtime.InteropServices.DispId(61441)]
         void ExplorerActivate();
         
@@ -979,14 +991,16 @@ namespace OLXLib
         /// See the Outlook Today pages for documentation on using Outlook Today.
         /// </summary>
         [System.Runtime.InteropServices.DispId(61447)]  
-        [System.Runtime.InteropServices.TypeLibFunc(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFunc(
+            System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void ExplorerSelectionChange();
      
         /// <summary>
         /// Calls Outlook's viewswitch javascript event for the Outlook Today control..
         /// See the Outlook Today pages for documentation on using Outlook Today.s
         /// </summary>
-        [System.Runtime.InteropServices.TypeLibFunc(((short)(64)))] 
+        [System.Runtime.InteropServices.TypeLibFunc(
+            System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)] 
         [System.Runtime.InteropServices.DispId(61444)]
         void ExplorerViewSwitch();
         
@@ -995,7 +1009,8 @@ namespace OLXLib
         /// See the Outlook Today pages for documentation on using Outlook Today.
         /// </summary>
         [System.Runtime.InteropServices.DispId(61445)]
-        [System.Runtime.InteropServices.TypeLibFunc(((short)(64)))]
+        [System.Runtime.InteropServices.TypeLibFunc(
+            System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void ExplorerBeforeViewSwitch(
             [System.Runtime.InteropServices.In()] 
             [System.Runtime.InteropServices.MarshalAs(

@@ -111,16 +111,16 @@ namespace OLXLib
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(50)]
         public virtual extern void NewDistributionList();
         /// <summary>
-        /// TypeLibFunc 0x40 marks the member as hidden in the type library, so it is omitted from
-        /// object browsers but can still be called.
+        /// TypeLibFuncFlags.FHidden marks the member as hidden in the type library, so it is omitted
+        /// from object browsers but can still be called.
         /// </summary>
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x33), TypeLibFunc((short) 0x40)]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x33), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void AddressMessage([In, MarshalAs(UnmanagedType.IDispatch)] object pdispContainer);
-        [DispId(0x34), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(0x34), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void AddressMeeting([In, MarshalAs(UnmanagedType.IDispatch)] object pdispContainer);
-        [TypeLibFunc((short) 0x40), DispId(0x36), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x36), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void SaveView([In, MarshalAs(UnmanagedType.BStr)] string ViewName);
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc((short) 0x40), DispId(0x37)]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x37)]
         public virtual extern void SetDesignMode();
         /// <summary>
         /// The date goes to the control as text rather than as a DateTime, so its parsing and
@@ -132,23 +132,23 @@ namespace OLXLib
         /// The value is marshaled as the enum type named by ComAliasName, keeping the type
         /// library's own name for it.
         /// </summary>
-        [TypeLibFunc((short) 0x40), DispId(0x42), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x42), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void RefreshFieldRegistry([In, ComAliasName("OLXLib.FR_REFRESHOPTIONS")] FR_REFRESHOPTIONS fro);
         /// <summary>
         /// These hidden members use DispIds in the 0xF000 range, apart from the numbering of the
         /// command methods above.
         /// </summary>
-        [DispId(0xf001), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(0xf001), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void ExplorerActivate();
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc((short) 0x40), DispId(0xf007)]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0xf007)]
         public virtual extern void ExplorerSelectionChange();
-        [DispId(0xf004), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(0xf004), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void ExplorerViewSwitch();
         /// <summary>
         /// Called with the name of the view about to be shown; the callee sets pVarCancel to true
         /// to keep the current view, so the flag is passed by reference rather than returned.
         /// </summary>
-        [TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0xf005)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0xf005)]
         public virtual extern void ExplorerBeforeViewSwitch([MarshalAs(UnmanagedType.BStr)] string bStrNewView, ref bool pVarCancel);
         [method: MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern event ViewCtlEvents_BeforeViewSwitchEventHandler BeforeViewSwitch;
