@@ -40,7 +40,7 @@ namespace OLXLib
         {
             // The control calls every advised sink for every event, so a sink registered for
             // another event also lands here; the null check makes that call a no-op.
-            if ((m_BeforeViewSwitchDelegate != null))
+            if (m_BeforeViewSwitchDelegate != null)
             {
                 // cancel is passed by ref, so a handler that sets it true sends the cancellation
                 // back to the control.
@@ -50,7 +50,7 @@ namespace OLXLib
 
         public void ViewSwitch()
         {
-            if ((m_ViewSwitchDelegate != null))
+            if (m_ViewSwitchDelegate != null)
             {
                 m_ViewSwitchDelegate();
             }
@@ -58,7 +58,7 @@ namespace OLXLib
 
         public void Activate()
         {
-            if ((m_ActivateDelegate != null))
+            if (m_ActivateDelegate != null)
             {
                 m_ActivateDelegate();
             }
@@ -66,7 +66,7 @@ namespace OLXLib
 
         public void SelectionChange()
         {
-            if ((m_SelectionChangeDelegate != null))
+            if (m_SelectionChangeDelegate != null)
             {
                 m_SelectionChangeDelegate();
             }
@@ -106,30 +106,11 @@ namespace OLXLib
         /// </summary>
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint
-                tmpConnectionPoint = null;
             // This IID selects the event connection point on the container; FindConnectionPoint
             // takes it by ref as the COM signature requires.
-            System.Guid tmpIID = new System.Guid(new byte[] {
-                        80,
-                        244,
-                        76,
-                        186,
-                        19,
-                        238,
-                        211,
-                        17,
-                        140,
-                        69,
-                        0,
-                        192,
-                        79,
-                        76,
-                        81,
-                        124});
+            System.Guid tmpIID = typeof(OLXLib.ViewCtlEvents).GUID;
             m_ConnectionPointContainer.FindConnectionPoint(
-                ref tmpIID, out tmpConnectionPoint);
-            m_ConnectionPoint = tmpConnectionPoint;
+                ref tmpIID, out m_ConnectionPoint);
             // A fresh list goes with the fresh connection point, so no cookie from an earlier
             // connection is ever unadvised on the new one.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -149,17 +130,15 @@ namespace OLXLib
             System.Threading.Monitor.Enter(this);
             try
             {
-                if ((m_ConnectionPoint == null))
+                if (m_ConnectionPoint == null)
                 {
                     Init();
                 }
                 OLXLib.ViewCtlEvents_SinkHelper tmpSinkHelper =
                     new OLXLib.ViewCtlEvents_SinkHelper();
-                int tmpCookie;
                 // Advise runs before the sink is stored, so if it throws, nothing is added to the
                 // list and no cookie is recorded.
-                m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 // The delegate is set only after Advise returns, so an event fired in between hits
                 // the null check in the sink and is dropped.
                 tmpSinkHelper.m_BeforeViewSwitchDelegate = handler;
@@ -187,21 +166,18 @@ namespace OLXLib
             {
                 // A null list means no handler is registered, so removing then does nothing and
                 // throws nothing. An unknown handler also leaves everything unchanged.
-                if ((m_aEventSinkHelpers != null))
+                if (m_aEventSinkHelpers != null)
                 {
-                    int tmpCount;
-                    tmpCount = m_aEventSinkHelpers.Count;
-                    for (int i = 0; (i < tmpCount); i = (i + 1))
+                    int tmpCount = m_aEventSinkHelpers.Count;
+                    for (int i = 0; i < tmpCount; i++)
                     {
-                        OLXLib.ViewCtlEvents_SinkHelper tmpSink;
-                        tmpSink = ((OLXLib.ViewCtlEvents_SinkHelper)(
-                            m_aEventSinkHelpers[i]));
+                        OLXLib.ViewCtlEvents_SinkHelper tmpSink =
+                            (OLXLib.ViewCtlEvents_SinkHelper)m_aEventSinkHelpers[i];
                         // Delegate Equals compares target and method, so a new delegate built from
                         // the same method and target still matches. Only sinks carrying this
                         // event's delegate can match.
-                        if ((((tmpSink.m_BeforeViewSwitchDelegate != null)
-                                    && tmpSink.m_BeforeViewSwitchDelegate.Equals(handler))
-                                    == true))
+                        if (tmpSink.m_BeforeViewSwitchDelegate != null
+                            && tmpSink.m_BeforeViewSwitchDelegate.Equals(handler))
                         {
                             // The sink leaves the list before Unadvise. If Unadvise throws, the
                             // sink is already gone and its cookie cannot be unadvised again from
@@ -210,7 +186,7 @@ namespace OLXLib
                             m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
                             // tmpCount was taken before RemoveAt, so 1 means the list is now
                             // empty.
-                            if ((tmpCount == 1))
+                            if (tmpCount == 1)
                             {
                                 // The last sink is gone, so the connection point is released at
                                 // once rather than waiting for the garbage collector.
@@ -249,15 +225,13 @@ namespace OLXLib
             {
                 // Same sequence as add_BeforeViewSwitch; only the delegate field assigned below
                 // differs.
-                if ((m_ConnectionPoint == null))
+                if (m_ConnectionPoint == null)
                 {
                     Init();
                 }
                 OLXLib.ViewCtlEvents_SinkHelper tmpSinkHelper =
                     new OLXLib.ViewCtlEvents_SinkHelper();
-                int tmpCookie;
-                m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_ViewSwitchDelegate = handler;
                 m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -281,24 +255,21 @@ namespace OLXLib
             {
                 // Same matching and teardown as remove_BeforeViewSwitch, keyed on
                 // m_ViewSwitchDelegate.
-                if ((m_aEventSinkHelpers != null))
+                if (m_aEventSinkHelpers != null)
                 {
-                    int tmpCount;
-                    tmpCount = m_aEventSinkHelpers.Count;
-                    for (int i = 0; (i < tmpCount); i = (i + 1))
+                    int tmpCount = m_aEventSinkHelpers.Count;
+                    for (int i = 0; i < tmpCount; i++)
                     {
-                        OLXLib.ViewCtlEvents_SinkHelper tmpSink;
-                        tmpSink = ((OLXLib.ViewCtlEvents_SinkHelper)(
-                            m_aEventSinkHelpers[i]));
-                        if ((((tmpSink.m_ViewSwitchDelegate != null)
-                                    && tmpSink.m_ViewSwitchDelegate.Equals(handler))
-                                    == true))
+                        OLXLib.ViewCtlEvents_SinkHelper tmpSink =
+                            (OLXLib.ViewCtlEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (tmpSink.m_ViewSwitchDelegate != null
+                            && tmpSink.m_ViewSwitchDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
                             // As before, this checks the count taken before the removal, so 1
                             // means the last sink of any event is gone.
-                            if ((tmpCount == 1))
+                            if (tmpCount == 1)
                             {
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(
                                     m_ConnectionPoint);
@@ -330,15 +301,13 @@ namespace OLXLib
             {
                 // Same sequence as add_BeforeViewSwitch; all four events share one connection
                 // point and one sink list.
-                if ((m_ConnectionPoint == null))
+                if (m_ConnectionPoint == null)
                 {
                     Init();
                 }
                 OLXLib.ViewCtlEvents_SinkHelper tmpSinkHelper =
                     new OLXLib.ViewCtlEvents_SinkHelper();
-                int tmpCookie;
-                m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_ActivateDelegate = handler;
                 m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -362,22 +331,19 @@ namespace OLXLib
             {
                 // Same matching and teardown as remove_BeforeViewSwitch, keyed on
                 // m_ActivateDelegate.
-                if ((m_aEventSinkHelpers != null))
+                if (m_aEventSinkHelpers != null)
                 {
-                    int tmpCount;
-                    tmpCount = m_aEventSinkHelpers.Count;
-                    for (int i = 0; (i < tmpCount); i = (i + 1))
+                    int tmpCount = m_aEventSinkHelpers.Count;
+                    for (int i = 0; i < tmpCount; i++)
                     {
-                        OLXLib.ViewCtlEvents_SinkHelper tmpSink;
-                        tmpSink = ((OLXLib.ViewCtlEvents_SinkHelper)(
-                            m_aEventSinkHelpers[i]));
-                        if ((((tmpSink.m_ActivateDelegate != null)
-                                    && tmpSink.m_ActivateDelegate.Equals(handler))
-                                    == true))
+                        OLXLib.ViewCtlEvents_SinkHelper tmpSink =
+                            (OLXLib.ViewCtlEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (tmpSink.m_ActivateDelegate != null
+                            && tmpSink.m_ActivateDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
-                            if ((tmpCount == 1))
+                            if (tmpCount == 1)
                             {
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(
                                     m_ConnectionPoint);
@@ -408,15 +374,13 @@ namespace OLXLib
             try
             {
                 // Same sequence as add_BeforeViewSwitch, storing the SelectionChange delegate.
-                if ((m_ConnectionPoint == null))
+                if (m_ConnectionPoint == null)
                 {
                     Init();
                 }
                 OLXLib.ViewCtlEvents_SinkHelper tmpSinkHelper =
                     new OLXLib.ViewCtlEvents_SinkHelper();
-                int tmpCookie;
-                m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-                tmpSinkHelper.m_dwCookie = tmpCookie;
+                m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
                 tmpSinkHelper.m_SelectionChangeDelegate = handler;
                 m_aEventSinkHelpers.Add(tmpSinkHelper);
             }
@@ -440,24 +404,21 @@ namespace OLXLib
             {
                 // Same matching and teardown as remove_BeforeViewSwitch, keyed on
                 // m_SelectionChangeDelegate.
-                if ((m_aEventSinkHelpers != null))
+                if (m_aEventSinkHelpers != null)
                 {
-                    int tmpCount;
-                    tmpCount = m_aEventSinkHelpers.Count;
-                    for (int i = 0; (i < tmpCount); i = (i + 1))
+                    int tmpCount = m_aEventSinkHelpers.Count;
+                    for (int i = 0; i < tmpCount; i++)
                     {
-                        OLXLib.ViewCtlEvents_SinkHelper tmpSink;
-                        tmpSink = ((OLXLib.ViewCtlEvents_SinkHelper)(
-                            m_aEventSinkHelpers[i]));
-                        if ((((tmpSink.m_SelectionChangeDelegate != null)
-                                    && tmpSink.m_SelectionChangeDelegate.Equals(handler))
-                                    == true))
+                        OLXLib.ViewCtlEvents_SinkHelper tmpSink =
+                            (OLXLib.ViewCtlEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if (tmpSink.m_SelectionChangeDelegate != null
+                            && tmpSink.m_SelectionChangeDelegate.Equals(handler))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
                             // The count includes sinks for every event, so the connection point is
                             // released only when no handler of any kind remains.
-                            if ((tmpCount == 1))
+                            if (tmpCount == 1)
                             {
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(
                                     m_ConnectionPoint);
