@@ -533,7 +533,7 @@ namespace OLXLib
     {
 
         /// <summary>
-        /// Writes the preference to the user?s .pst file.
+        /// Writes the preference to the user's .pst file.
         /// </summary>
         [System.Runtime.InteropServices.DispId(2)]
         void SetPref(
@@ -547,7 +547,7 @@ namespace OLXLib
             string szvalue);
 
         /// <summary>
-        /// Retrieves the preference from the user?s .pst file.
+        /// Retrieves the preference from the user's .pst file.
         /// </summary>
         [System.Runtime.InteropServices.DispId(3)]
         [return: System.Runtime.InteropServices.MarshalAs(
@@ -559,7 +559,7 @@ namespace OLXLib
             string szname);
 
         /// <summary>
-        /// Deletes all preferences from the user?s .pst file.
+        /// Deletes all preferences from the user's .pst file.
         /// </summary>
         [System.Runtime.InteropServices.DispId(4)]
         void DeletePrefs();
@@ -1001,7 +1001,7 @@ namespace OLXLib
     {
 
         /// <summary>
-        /// Writes the preference to the user?s .pst file.
+        /// Writes the preference to the user's .pst file.
         /// </summary>
         [System.Runtime.InteropServices.DispId(2)]
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -1016,7 +1016,7 @@ namespace OLXLib
             string szvalue);
 
         /// <summary>
-        /// Retrieves the preference from the user?s .pst file.
+        /// Retrieves the preference from the user's .pst file.
         /// </summary>
         [System.Runtime.InteropServices.DispId(3)]
         [return: System.Runtime.InteropServices.MarshalAs(
@@ -1029,7 +1029,7 @@ namespace OLXLib
             string szname);
 
         /// <summary>
-        /// Deletes all preferences from the user?s .pst file.
+        /// Deletes all preferences from the user's .pst file.
         /// </summary>
         [System.Runtime.InteropServices.DispId(4)]
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
